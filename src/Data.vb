@@ -1,0 +1,73 @@
+Imports System.Windows
+Imports System.ComponentModel
+
+Public Class Division
+    Public Sub New(ByVal name As String)
+        Me.Name = name
+        ' Starts empty, never Nothing.
+        Me.Teams = New List(Of Team)
+    End Sub
+
+    Public Property Name() As String
+    Public Property Teams() As List(Of Team)
+End Class
+
+
+Public Class League
+
+    Public Sub New(ByVal name As String)
+        Me.Name = name
+        Me.Divisions = New List(Of Division)
+    End Sub
+
+    Public Property Name As String
+    Public Property Divisions() As List(Of Division)
+End Class
+
+Public Class Team
+    Implements System.ComponentModel.INotifyPropertyChanged
+    Dim name_Renamed As String
+    Dim check As Boolean
+
+    ''' <summary>
+    ''' Sets go through the properties, but no handler can be attached yet, so nothing is notified.
+    ''' </summary>
+    Public Sub New(ByVal name As String, ch As Boolean)
+        Me.Name = name
+        Me.IsChecked = ch
+
+    End Sub
+    Property Name() As String
+        Get
+            Return Me.name_Renamed
+        End Get
+        Set(ByVal value As String)
+            ' Notify only on a real change, so the TwoWay checkbox binding does not echo back. VB
+            ' compares Nothing and "" as equal here, so that swap raises nothing.
+            If value <> name_Renamed Then
+                name_Renamed = value
+                NotifyPropertyChanged("Name")
+            End If
+        End Set
+    End Property
+    Property IsChecked() As Boolean
+        Get
+            Return check
+        End Get
+        Set(ByVal value As Boolean)
+            If value <> check Then
+                check = value
+                NotifyPropertyChanged("IsChecked")
+            End If
+        End Set
+    End Property
+
+
+    Public Event PropertyChanged As PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
+
+    Private Sub NotifyPropertyChanged(ByVal info As String)
+        RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(info))
+
+    End Sub
+
+End Class
