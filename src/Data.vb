@@ -71,3 +71,27 @@ Public Class Team
     End Sub
 
 End Class
+
+Public Class LeagueData
+    ''' <summary>
+    ''' The leagues that the window shows: two leagues of two divisions, each with three teams,
+    ''' the odd-numbered teams created checked.
+    ''' </summary>
+    Public Shared Function Create() As List(Of League)
+        Dim leagues As New List(Of League)
+        Dim teamNumber As Integer = 0
+        For Each leagueName In {"League A", "League B"}
+            Dim league As New League(leagueName)
+            For Each divisionName In {"Division A", "Division B"}
+                Dim division As New Division(divisionName)
+                For i = 1 To 3
+                    teamNumber += 1
+                    division.Teams.Add(New Team("Team " & teamNumber, teamNumber Mod 2 = 1))
+                Next
+                league.Divisions.Add(division)
+            Next
+            leagues.Add(league)
+        Next
+        Return leagues
+    End Function
+End Class

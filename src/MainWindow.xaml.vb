@@ -5,7 +5,7 @@ Partial Public Class MainWindow
 
     Public Sub New()
         InitializeComponent()
-
+        Me.DataContext = LeagueData.Create()
 
     End Sub
   
