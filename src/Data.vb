@@ -26,7 +26,7 @@ End Class
 
 Public Class Team
     Implements System.ComponentModel.INotifyPropertyChanged
-    Dim name_Renamed As String
+    Dim _name As String
     Dim check As Boolean
 
     ''' <summary>
@@ -39,13 +39,13 @@ Public Class Team
     End Sub
     Property Name() As String
         Get
-            Return Me.name_Renamed
+            Return Me._name
         End Get
         Set(ByVal value As String)
             ' Notify only on a real change, so the TwoWay checkbox binding does not echo back. VB
             ' compares Nothing and "" as equal here, so that swap raises nothing.
-            If value <> name_Renamed Then
-                name_Renamed = value
+            If value <> _name Then
+                _name = value
                 NotifyPropertyChanged("Name")
             End If
         End Set
