@@ -32,9 +32,9 @@ Public Class Team
     ''' <summary>
     ''' Sets go through the properties, but no handler can be attached yet, so nothing is notified.
     ''' </summary>
-    Public Sub New(ByVal name As String, ch As Boolean)
+    Public Sub New(ByVal name As String, isChecked As Boolean)
         Me.Name = name
-        Me.IsChecked = ch
+        Me.IsChecked = isChecked
 
     End Sub
     Property Name() As String
