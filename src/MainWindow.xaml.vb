@@ -19,6 +19,5 @@ Partial Public Class MainWindow
 
 
     Private Sub CheckBox_Checked(sender As System.Object, e As System.Windows.RoutedEventArgs)
-        Dim ua
     End Sub
 End Class
